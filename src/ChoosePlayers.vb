@@ -80,7 +80,7 @@ Public Class ChoosePlayers
         MainFrm.pctCurrPlayer.Image = Graphics.pb_cone_50.Image
         'Start het spel zelf
         GameStage = "Starting"
-        Me.Hide()
+        Me.Close()
     End Sub
 
 End Class
