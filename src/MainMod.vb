@@ -9,8 +9,8 @@ Module MainMod
         Dim DestTag As String
         Dim msg As String
 
-        ' Both indexes and both tooltip texts are read before any piece moves, because MoveFromA2B
-        ' clears the source cell's image, tooltip and Tag.
+        ' Both indexes and both house names (the cells' tooltips) are read before any piece moves,
+        ' because MoveFromA2B clears the source cell's image and Tag.
         SourcePawnInx = GetPawnInx(pb_source)
         DestPawnInx = GetPawnInx(pb_sender)
         SourceTag = MainFrm.ToolTip.GetToolTip(pb_source)
@@ -1056,8 +1056,8 @@ Module MainMod
 
     ''' <summary>
     ''' Animates a piece image from one cell to another with the floating pb_temp sprite. The source
-    ''' cell is emptied of image, tooltip and Tag; the destination gets only the image, so the
-    ''' caller must set its Tag.
+    ''' cell is emptied of image and Tag, and keeps its tooltip, the house's name; the destination
+    ''' gets only the image, so the caller must set its Tag.
     ''' </summary>
     Public Sub MoveFromA2B(ByRef Bron As PictureBox, ByRef Bestemming As PictureBox)
         Try
@@ -1085,7 +1085,6 @@ Module MainMod
             MainFrm.pb_temp.BringToFront()
 
             Bron.Image = Nothing
-            MainFrm.ToolTip.SetToolTip(Bron, "")
             Bron.Tag = ""
             Dim XPos As Int64 = MainFrm.pb_temp.Location.X
             Dim YPos As Int64 = MainFrm.pb_temp.Location.Y

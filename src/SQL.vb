@@ -57,8 +57,8 @@ Module SQL
         Dim MyLen As Integer
         Dim TooMany As Integer
         Dim Msgstr As String
-        MyLen = MainFrm.lst_log.Items.Count - 1
-        TooMany = MyLen + 1 - MaxLogrecords2Store
+        MyLen = MainFrm.lst_log.Items.Count
+        TooMany = MyLen - MaxLogrecords2Store
         Msgstr = ""
         If TooMany >= 1 Then
             MyLen = CInt(MaxLogrecords2Store)
