@@ -406,7 +406,7 @@ Partial Public Class MainFrm
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
         ' Element 0 of the command-line arguments is the program path, so Rules.chm is expected in
         ' the same folder as the executable.
-        Dim GameRulesHelpFile As String = Path.GetDirectoryName(Environment.GetCommandLineArgs()(0)) & "\Rules.chm"
+        Dim GameRulesHelpFile As String = Path.Combine(Path.GetDirectoryName(Environment.GetCommandLineArgs()(0)), "Rules.chm")
         ' ShowHelp opens the compiled help file with the form as its owner.
         Help.ShowHelp(Me, GameRulesHelpFile)
     End Sub
@@ -419,9 +419,9 @@ Partial Public Class MainFrm
             ' Checking first gives a plain message when the file is absent. Failures while opening
             ' it, such as no program being registered for PDF, are reported by the Catch below.
             If File.Exists(pdfFilePath) Then
-                ' Process.Start with a document path opens it in the program associated with that
-                ' file type.
-                Process.Start(pdfFilePath)
+                ' xdg-open opens the document in the program associated with that file type; Mono
+                ' here starts no program for a bare document path.
+                Process.Start("xdg-open", """" & pdfFilePath & """")
             Else
                 MsgBox("PDF file not found", vbInformation + vbOKOnly, "The game says:")
             End If
