@@ -359,8 +359,10 @@ Module SQL
         ' This fixed-width year-first format makes the stored timestamps sort correctly as text.
         timestamp = Now.ToString("yyyy-MM-dd HH:mm:ss")
         My_SpinnerState = "0"
-        ' The spinner button's enabled state is stored as 0 or 1 and read back as SpinnerState.
-        If MainFrm.btn_spinner.Enabled = True Then
+        ' Whether the turn waits for a spin, the state in which the spinner button is enabled, is
+        ' stored as 0 or 1 and read back as SpinnerState. The button itself reads as disabled while
+        ' the modal save dialog is open under Mono.
+        If Waiting4Dice = True Then
             My_SpinnerState = "1"
         End If
         Try

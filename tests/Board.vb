@@ -47,8 +47,8 @@ Friend Module Board
     ''' <summary>An exception thrown by a dialog's answer, thrown again by Handler.</summary>
     Private Failure As Exception
 
-    Sub Handler(target As Object, name As String)
-        target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, {Nothing, EventArgs.Empty})
+    Sub Handler(target As Object, name As String, Optional e As EventArgs = Nothing)
+        target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(target, {Nothing, If(e, EventArgs.Empty)})
         Dim thrown As Exception = Failure
         Failure = Nothing
         If thrown IsNot Nothing Then Throw New Exception("The dialog's answer failed", thrown)
