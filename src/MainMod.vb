@@ -9,8 +9,8 @@ Module MainMod
         Dim DestTag As String
         Dim msg As String
 
-        ' Both indexes and both house names (the cells' tooltips) are read before any piece moves,
-        ' because MoveFromA2B clears the source cell's image and Tag.
+        ' Both indexes are read before any piece moves, because MoveFromA2B clears the source
+        ' cell's image and Tag. The house names are the cells' tooltips.
         SourcePawnInx = GetPawnInx(pb_source)
         DestPawnInx = GetPawnInx(pb_sender)
         SourceTag = MainFrm.ToolTip.GetToolTip(pb_source)

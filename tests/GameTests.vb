@@ -87,7 +87,7 @@ Public Class GameTests
 
     <Fact>
     Public Sub ADropMovesThePieceAndTwoOrThreePassTheTurnOneFourFiveKeepIt()
-        Dim frm As MainFrm = Board.Running(2)
+        Board.Running(2)
         DoBoardDragDrop(Cell("c_11"), Nothing, Cell("c_09"), Cell("c_11"))
         Assert.Same(Cell("c_11"), Pawns(8).MyCurrentLocation)
         Assert.Equal("c_09", Cell("c_11").Tag)
@@ -112,7 +112,6 @@ Public Class GameTests
         ProcessThisTurn()
         Dim best As PossibleMovesRecord = PossibleMoves(0)
         Dim count As Integer = PossibleMoves.Length
-        Dim rows As ListView.ListViewItemCollection = Nothing
         WhenShown(My.Forms.MovesFrm, Sub()
                                          With My.Forms.MovesFrm
                                              Assert.Equal(count, .lv.Items.Count)
