@@ -121,6 +121,8 @@ Public Class Restoregame
             Application.DoEvents()
             Me.Cursor = Cursors.Default
             GameStage = "Running"
+            UserBreaksOffGame = False
+            MainFrm.StopGame.Enabled = True
             txt = "Game Restored, player " & PlayerSequence(CurrentPlayer).myAlias & " continues..."
             Log(txt)
             Meld("Restore succesful, press Exit to return to the restored Game")

@@ -74,7 +74,7 @@ Public Class Settings
         Me.Close()
     End Sub
 
-    Private Sub chk_option_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chk_option_CheckedChanged(sender As Object, e As EventArgs) Handles chk_LastFiveSave.CheckedChanged
         If chk_LastFiveSave.Checked Then MainFrm.lamp.Image = Graphics.pb_lampaan.Image Else MainFrm.lamp.Image = Graphics.pb_lampuit.Image
     End Sub
 

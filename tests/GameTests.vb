@@ -197,18 +197,22 @@ Public Class GameTests
         Assert.Equal("0", My.Settings.LastFiveSave)
         Assert.Equal("0", My.Settings.MoveBackWards)
 
+        LastFiveSave = True
+        frm.lamp.Image = My.Forms.Graphics.pb_lampaan.Image
         WhenShown(My.Forms.Settings, Sub()
                                          With My.Forms.Settings
                                              .cmb_red.SelectedIndex = 0
                                              .txt_alias_player1.Text = "Nobody"
-                                             .chk_LastFiveSave.Checked = True
+                                             .chk_LastFiveSave.Checked = False
+                                             Assert.Same(My.Forms.Graphics.pb_lampuit.Image, frm.lamp.Image)
                                              .btn_cancel.PerformClick()
                                          End With
                                      End Sub)
         Handler(frm, "Settings_Click")
         Assert.Equal(ComputerOpponent, PlayerSequence(0).myTypeOfPlayer)
         Assert.Equal("Cleo", PlayerSequence(0).myAlias)
-        Assert.False(LastFiveSave)
+        Assert.Same(My.Forms.Graphics.pb_lampaan.Image, frm.lamp.Image)
+        Assert.True(LastFiveSave)
         Assert.Equal("0", My.Settings.LastFiveSave)
     End Sub
 

@@ -77,6 +77,20 @@ Public Class SaveTests
     End Sub
 
     <Fact>
+    Public Sub AGameRestoredAfterAStopCanBeStoppedAndPlaysOn()
+        Dim frm As MainFrm = Board.Running()
+        Save("after a stop")
+        Handler(frm, "StopGame_Click")
+        WhenShown(My.Forms.Restoregame, Sub() My.Forms.Restoregame.btn_restore.PerformClick())
+        Handler(frm, "ToolStripMenuItem6_Click")
+        Assert.True(frm.StopGame.Enabled)
+
+        ProcessThisTurn()
+        Assert.Equal("Running", GameStage)
+        Assert.True(Waiting4Selection)
+    End Sub
+
+    <Fact>
     Public Sub RemovingASaveDeletesItsRowsAndKeepsTheOthers()
         Board.Running()
         Dim kept As Integer = Save("kept")
