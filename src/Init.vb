@@ -148,9 +148,10 @@ Module Init
         Else
 
             ' Every non-swappable pawn of this colour is counted, pairs and blockades alike, so
-            ' CountMyCurrentBlockes must run first for MyCurrentBlockades to be current. Example:
-            ' two separate pairs give 4 pawns, 4 / 2 = 2, minus 0 blockades = 2.
-            MyCurrentDefended = iX / 2 - MyCurrentBlockades  '--> =aantal in defensie
+            ' CountMyCurrentBlockes must run first for MyCurrentBlockades to be current. The three
+            ' pawns of each blockade are taken off before pairing. Example: a blockade and a
+            ' separate pair give 5 pawns, (5 - 3) \ 2 = 1.
+            MyCurrentDefended = (iX - 3 * MyCurrentBlockades) \ 2  '--> =aantal in defensie
         End If
 
     End Sub
@@ -517,7 +518,7 @@ Module Init
 
     Sub StopCurrentGame()
         Dim inputLine As String = ""
-        Select Case MsgBox("Really break off current Game?", vbOKCancel Or vbAbortRetryIgnore Or vbQuestion, "User abort...")
+        Select Case MsgBox("Really break off current Game?", vbOKCancel Or vbQuestion, "User abort...")
             Case vbOK, vbYes
                 UserBreaksOffGame = True
                 Info("Game Idle, User has ended this Game")

@@ -587,10 +587,9 @@ Module MainMod
         If CurrAactBlocks = 0 Then
             DesiredDefences = 0
         Else
-            ' Pieces already inside blockades are taken off the pair count. For example, 8
-            ' unswappable pieces with 2 blockades give 4 - 2 = 2. CInt rounds halves to even, so
-            ' 2.5 becomes 2.
-            DesiredDefences = CInt(CurrAactBlocks / 2 - DesiredAactBlocks)
+            ' The three pieces of each blockade are taken off before pairing. For example, 5
+            ' unswappable pieces with 1 blockade give (5 - 3) \ 2 = 1.
+            DesiredDefences = (CurrAactBlocks - 3 * DesiredAactBlocks) \ 2
         End If
         If Debugrun = True Then WriteLog("[AdditionalBonus] Aantal Sim Defences  " & DesiredDefences)
 
@@ -973,7 +972,7 @@ Module MainMod
 
                 Case "Computer Opponent"
                     SetCurrentPlayerPawnImage()
-                    Info(PlayerSequence(0).myAlias & " spins the Spinner.")
+                    Info(PlayerSequence(CurrentPlayer).myAlias & " spins the Spinner.")
                     DiceClickBeingProcessed = False
                     Waiting4Dice = True
                     MainFrm.btn_spinner_Click(vbNull, Nothing)
@@ -1304,9 +1303,9 @@ Module MainMod
         For Each pb As PictureBox In MainFrm.Controls.OfType(Of PictureBox)
 
             'controleer naam
-            If Left(pb.Name, 2) = "c_" Then
-                ' Only board cells, whose names start with c_, are affected. Finish cells keep
-                ' their AllowDrop setting.
+            If Left(pb.Name, 2) = "c_" Or InStr("xz", Left(pb.Name, 1)) <> 0 Then
+                ' Board cells, whose names start with c_, and the finish cells, whose names start
+                ' with x or z, are affected.
                 pb.AllowDrop = False
             End If
         Next

@@ -83,6 +83,8 @@ Public Class RemoveSaveGames
                 lv.Items.Add(lvi)
 
             Loop
+            dbReader.Close()
+            query.Dispose()
 
         Catch ex As Exception
             ' The message box always shows, but the log line is written only when Debugrun is set.

@@ -149,6 +149,7 @@ Public Class Restoregame
             Close()
 
         Else
+            Me.Cursor = Cursors.Default
             MsgBox("Could not retrieve Pawn Information, restore not possible")
             Exit Sub
         End If
@@ -284,6 +285,8 @@ Public Class Restoregame
                     lv.Items.Add(itmX)
 
                 End While
+                sqliteDR.Close()
+                sqlitecmd.Dispose()
                 If .Items.Count >= 1 Then
                     Dim itm_LastRecord As New ListViewItem
                     lv.Items.Item(0).Selected = True

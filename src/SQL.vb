@@ -59,7 +59,8 @@ Module SQL
         Dim Msgstr As String
         MyLen = MainFrm.lst_log.Items.Count
         TooMany = MyLen - MaxLogrecords2Store
-        Msgstr = ""
+        ' The note row is written only when lines are left out; a Nothing note is skipped below.
+        Msgstr = Nothing
         If TooMany >= 1 Then
             MyLen = CInt(MaxLogrecords2Store)
             Msgstr = "Too many lines in log, " & TooMany & " line(s) not stored."
@@ -448,7 +449,7 @@ Module SQL
             If Connect.State = 1 Then Connect.Close()
         Catch ex As Exception
             MsgBox("[GME_SEQ1_NEXTVAL] error: " & ex.Message, vbExclamation, "Senet says:")
-            GME_SEQ1_NEXTVAL = -1
+            ResultVal = -1
         End Try
         Return ResultVal
     End Function

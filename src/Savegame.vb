@@ -19,8 +19,8 @@ Public Class Savegame
             End If
             '' First disable the buttons, so no action can be taken during processing
             Cursor = Cursors.AppStarting
-            ' Save stays enabled while the steps run, but Meld calls DoEvents, so clicks are still
-            ' processed.
+            ' Meld calls DoEvents, so clicks are still processed while the steps run.
+            btn_save.Enabled = False
             btn_cancel.Enabled = False
             btn_exit.Enabled = False
             Dim SaveError As Boolean = False
@@ -38,6 +38,8 @@ Public Class Savegame
                 '' If not - exit the entire procedure
                 SaveError = True
                 Cursor = Cursors.Default
+                btn_exit.Enabled = True
+                btn_cancel.Enabled = True
                 MsgBox("Could not save Meta Game Data")
                 Meld(
                     "Cannot continue save without correctly Stored Meta Game data.")

@@ -146,6 +146,20 @@ Public Class GameTests
         ProcessThisTurn()
         Assert.Same(best.Destination, Pawns(best.PawnID).MyCurrentLocation)
         Assert.Equal(1, CurrentPlayer)
+
+        ' Two pairs and a piece that joins one into a blockade: a pair is lost, a blockade won.
+        Board.Running(4)
+        Place(0, "c_11")
+        Place(2, "c_12")
+        Place(4, "c_16")
+        Place(6, "c_17")
+        GetPossibleMoves()
+        Assert.Equal(2, MyCurrentDefended)
+        Assert.Equal(9 + 4 * 10, PossibleMoves.First(Function(m) m.Source.Name = "c_09").Profit)
+        Place(8, "c_13")
+        GetPossibleMoves()
+        Assert.Equal(1, MyCurrentBlockades)
+        Assert.Equal(1, MyCurrentDefended)
     End Sub
 
     <Fact>

@@ -82,6 +82,13 @@ Public Class RuleTests
         Place(6, "c_25")
         Pawns(6).EnteredTheHouseOfHappiness = True
         GetPossibleMoves()
+        Waiting4Dice = False
+        Dim left As New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
+        DoBoardMouseDown(Cell("c_29"), left)
+        Assert.True(Cell("z05").AllowDrop)
+        DoBoardMouseDown(Cell("c_25"), left)
+        Assert.False(Cell("z05").AllowDrop)
+        MouseIsDown = False
         Assert.True(PossibleMoves.Length > 2)
         Assert.Same(Cell("z05"), PossibleMoves(0).Destination)
         Assert.Same(Cell("c_27"), PossibleMoves(PossibleMoves.Length - 1).Destination)

@@ -19,12 +19,14 @@ Public Class SaveTests
         End Using
     End Function
 
-    Private Shared Function Save(description As String) As Integer
+    ''' <summary>Saves through File > Save; whileSaving runs at the first step's DoEvents.</summary>
+    Private Shared Function Save(description As String, Optional whileSaving As Action = Nothing) As Integer
         Dim id As Integer = -1
         WhenShown(My.Forms.Savegame, Sub()
                                          With My.Forms.Savegame
                                              id = CInt(.txt_game_id.Text)
                                              .txt_description.Text = description
+                                             If whileSaving IsNot Nothing Then .BeginInvoke(whileSaving)
                                              .btn_save.PerformClick()
                                              .btn_exit.PerformClick()
                                          End With
@@ -37,11 +39,13 @@ Public Class SaveTests
     Public Sub SavingARunningGameStoresItWithEveryLogLine()
         Dim frm As MainFrm = Board.Running()
         Log("Cones's turn")
-        Dim id As Integer = Save("kept")
+        Dim saveEnabled As Boolean = True
+        Dim id As Integer = Save("kept", Sub() saveEnabled = My.Forms.Savegame.btn_save.Enabled)
+        Assert.False(saveEnabled)
         Assert.Equal(1L, Rows("SaveGames", "ID", id))
         Assert.Equal(2L, Rows("Player", "GME_ID", id))
         Assert.Equal(10L, Rows("Pawns", "GME_ID", id))
-        Assert.Equal(frm.lst_log.Items.Count + 1, Rows("Logrecord", "MHN_ID", id))
+        Assert.Equal(frm.lst_log.Items.Count, Rows("Logrecord", "MHN_ID", id))
     End Sub
 
     <Fact>
