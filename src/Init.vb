@@ -137,7 +137,7 @@ Module Init
         End If
     End Sub
 
-    Sub CountMyCurrentMyCurrentDefended()
+    Sub CountMyCurrentDefended()
         Dim iX As Integer = 0
         For inx As Integer = 0 To Pawns.Length - 1
             If Pawns(inx).MyColor = PlayerSequence(CurrentPlayer).myColor And Pawns(inx).Swappable = False Then iX += 1

@@ -24,16 +24,16 @@ Partial Class MainFrm
     Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
     Friend WithEvents FileToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents NewGameToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
-    Friend WithEvents ToolStripMenuItem5 As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem6 As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem7 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents SaveCurrentGameToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LoadPreviousGameToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RemoveSavedGameToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
     Friend WithEvents ExitGameToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents GameRulesToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents AboutAgonTheQueensGuardsToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents AboutProfessorIrvingFinkelToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ProfessorFinkelsAgonGameToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents lbl_status As StatusStrip
     Friend WithEvents status As ToolStripStatusLabel

@@ -350,13 +350,13 @@ Partial Public Class MainFrm
         End If
     End Sub
 
-    Private Sub move_options_MouseEnter(sender As Object, e As EventArgs) Handles moves.MouseEnter
+    Private Sub moves_MouseEnter(sender As Object, e As EventArgs) Handles moves.MouseEnter
         ' The highlight image is shown only while a selection is awaited, so a disabled button
         ' does not light up on hover.
         If Waiting4Selection Then moves.Image = Graphics.moves_gotfocus.Image
     End Sub
 
-    Private Sub move_options_MouseLeave(sender As Object, e As EventArgs) Handles moves.MouseLeave
+    Private Sub moves_MouseLeave(sender As Object, e As EventArgs) Handles moves.MouseLeave
         ' Leaving restores whichever image matches the current waiting state, so the button never
         ' stays highlighted after the cursor has gone.
         If Waiting4Selection Then
@@ -366,7 +366,7 @@ Partial Public Class MainFrm
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem5.Click
+    Private Sub SaveCurrentGameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SaveCurrentGameToolStripMenuItem.Click
         ' This is an exact string comparison, so GameStage must hold exactly "Running" for a save
         ' to be allowed.
         If GameStage <> "Running" Then
@@ -379,7 +379,7 @@ Partial Public Class MainFrm
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem6_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem6.Click
+    Private Sub LoadPreviousGameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LoadPreviousGameToolStripMenuItem.Click
         ' Confirmation is asked only when a running game would be replaced. In any other stage the
         ' restore dialog opens at once.
         If GameStage = "Running" Then
@@ -395,15 +395,15 @@ Partial Public Class MainFrm
         If CancelWasPressed Then CancelWasPressed = False
     End Sub
 
-    Private Sub ToolStripMenuItem7_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem7.Click
+    Private Sub RemoveSavedGameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoveSavedGameToolStripMenuItem.Click
         RemoveSaveGames.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem3.Click
+    Private Sub AboutProfessorIrvingFinkelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutProfessorIrvingFinkelToolStripMenuItem.Click
         Finkel.ShowDialog()
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
+    Private Sub GameRulesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GameRulesToolStripMenuItem.Click
         ' Element 0 of the command-line arguments is the program path, so Rules.chm is expected in
         ' the same folder as the executable.
         Dim GameRulesHelpFile As String = Path.Combine(Path.GetDirectoryName(Environment.GetCommandLineArgs()(0)), "Rules.chm")

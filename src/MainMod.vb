@@ -357,7 +357,7 @@ Module MainMod
         ' The counts of the player's own blockades and defences are taken here, before the loop
         ' below resets the Blockade and Swappable flags of every piece.
         CountMyCurrentBlockes
-        CountMyCurrentMyCurrentDefended()
+        CountMyCurrentDefended()
         If Debugrun = True Then WriteLog("[GetPossibleMoves] Mijn Huidige Blokkades= " & MyCurrentBlockades)
         If Debugrun = True Then WriteLog("[GetPossibleMoves] Mijn Huidige Defences= " & MyCurrentDefended)
 

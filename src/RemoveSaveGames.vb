@@ -102,7 +102,7 @@ Public Class RemoveSaveGames
     Private Sub InitControls()
         btn_cancel.Enabled = True
         btn_exit.Enabled = True
-        btn_restore.Enabled = False
+        btn_remove.Enabled = False
         CancelWasPressed = False
     End Sub
 
@@ -133,22 +133,22 @@ Public Class RemoveSaveGames
         idx = lv.SelectedItems.Count
 
         If idx = 0 Then
-            btn_restore.Enabled = False
+            btn_remove.Enabled = False
             Exit Sub
         End If
-        btn_restore.Enabled = True
+        btn_remove.Enabled = True
     End Sub
 
     Private Sub lv_MouseUp(sender As Object, e As MouseEventArgs) Handles lv.MouseUp
         If lv.SelectedItems.Count = 0 Then
-            btn_restore.Enabled = False
+            btn_remove.Enabled = False
             Exit Sub
         End If
-        btn_restore.Enabled = True
+        btn_remove.Enabled = True
 
     End Sub
 
-    Private Sub btn_restore_Click(sender As Object, e As EventArgs) Handles btn_restore.Click
+    Private Sub btn_remove_Click(sender As Object, e As EventArgs) Handles btn_remove.Click
 
         Dim qry As String
         Dim row As ListViewItem

@@ -245,7 +245,7 @@ Public Class GameTests
                                        shown &= My.Forms.Finkel.txt_about.Text
                                        My.Forms.Finkel.btn_ok.PerformClick()
                                    End Sub)
-        Handler(frm, "ToolStripMenuItem3_Click")
+        Handler(frm, "AboutProfessorIrvingFinkelToolStripMenuItem_Click")
         Assert.Contains("Finkel", shown)
         Assert.False(My.Forms.Finkel.Visible)
     End Sub

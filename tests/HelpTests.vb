@@ -29,7 +29,7 @@ Public Class HelpTests
     <Fact>
     Public Sub GameRulesHandsTheHelpViewerAnExistingRulesChm()
         Dim frm As MainFrm = Board.Main()
-        Dim argument As String = Recorded("helpviewer", Sub() Handler(frm, "ToolStripMenuItem2_Click"))
+        Dim argument As String = Recorded("helpviewer", Sub() Handler(frm, "GameRulesToolStripMenuItem_Click"))
         Assert.Equal("Rules.chm", IO.Path.GetFileName(argument))
         Assert.True(IO.File.Exists(argument), argument)
     End Sub

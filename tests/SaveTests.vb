@@ -31,7 +31,7 @@ Public Class SaveTests
                                              .btn_exit.PerformClick()
                                          End With
                                      End Sub)
-        Handler(My.Forms.MainFrm, "ToolStripMenuItem5_Click")
+        Handler(My.Forms.MainFrm, "SaveCurrentGameToolStripMenuItem_Click")
         Return id
     End Function
 
@@ -63,7 +63,7 @@ Public Class SaveTests
         frm.btn_spinner.Enabled = False
         GameStage = "Idle"
         WhenShown(My.Forms.Restoregame, Sub() My.Forms.Restoregame.btn_restore.PerformClick())
-        Handler(frm, "ToolStripMenuItem6_Click")
+        Handler(frm, "LoadPreviousGameToolStripMenuItem_Click")
 
         Assert.Equal("Running", GameStage)
         Assert.Same(Cell("c_15"), Pawns(8).MyCurrentLocation)
@@ -86,7 +86,7 @@ Public Class SaveTests
         Save("after a stop")
         Handler(frm, "StopGame_Click")
         WhenShown(My.Forms.Restoregame, Sub() My.Forms.Restoregame.btn_restore.PerformClick())
-        Handler(frm, "ToolStripMenuItem6_Click")
+        Handler(frm, "LoadPreviousGameToolStripMenuItem_Click")
         Assert.True(frm.StopGame.Enabled)
 
         ProcessThisTurn()
@@ -103,11 +103,11 @@ Public Class SaveTests
                                                 With My.Forms.RemoveSaveGames
                                                     .lv.Items(1).Selected = True
                                                     Handler(My.Forms.RemoveSaveGames, "lv_MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
-                                                    .btn_restore.PerformClick()
+                                                    .btn_remove.PerformClick()
                                                     .btn_exit.PerformClick()
                                                 End With
                                             End Sub)
-        Handler(My.Forms.MainFrm, "ToolStripMenuItem7_Click")
+        Handler(My.Forms.MainFrm, "RemoveSavedGameToolStripMenuItem_Click")
         For Each table As String() In {({"SaveGames", "ID"}), ({"Player", "GME_ID"}), ({"Pawns", "GME_ID"}), ({"Logrecord", "MHN_ID"})}
             Assert.Equal(0L, Rows(table(0), table(1), removed))
             Assert.NotEqual(0L, Rows(table(0), table(1), kept))
