@@ -7,7 +7,7 @@ Public Class ChoosePlayers
     'Pas de te tonen waarden aan.
     Private Sub VulWaardenIn()
         'Toon de niet wijzigbare velden
-        If (PlayerSequence(0).myTypeOfPlayer = "Human Opponent") Then
+        If (PlayerSequence(0).myTypeOfPlayer = HumanOpponent) Then
             ' Index 0 is "Human Opponent" in the item list; any other stored type shows as the
             ' computer choice.
             cmb_red.SelectedIndex = 0
@@ -15,7 +15,7 @@ Public Class ChoosePlayers
             cmb_red.SelectedIndex = 1
         End If
 
-        If (PlayerSequence(1).myTypeOfPlayer = "Human Opponent") Then
+        If (PlayerSequence(1).myTypeOfPlayer = HumanOpponent) Then
             cmb_purple.SelectedIndex = 0
         Else
             cmb_purple.SelectedIndex = 1
@@ -40,9 +40,7 @@ Public Class ChoosePlayers
     End Sub
 
     Private Sub btn_ok_Click(sender As Object, e As EventArgs) Handles btn_ok.Click
-        Dim tempTrue As Boolean = True
-
-        If tempTrue = chk_LastFiveSave.Checked Then
+        If chk_LastFiveSave.Checked Then
             ' The settings hold the options as the strings "1" and "0", not as Booleans.
             My.Settings.LastFiveSave = "1"
             LastFiveSave = True
@@ -53,7 +51,7 @@ Public Class ChoosePlayers
             MainFrm.lamp.Image = Graphics.pb_lampuit.Image
         End If
 
-        If tempTrue = chk_MoveBackWards.Checked Then
+        If chk_MoveBackWards.Checked Then
             My.Settings.MoveBackWards = "1"
             MainFrm.lamp_backwards.Image = Graphics.pb_lampaan.Image
             MoveBackWards = True

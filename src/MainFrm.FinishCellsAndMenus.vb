@@ -4,15 +4,13 @@ Partial Public Class MainFrm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' GetData returns Nothing when the drop carries no PictureBox, so source can be Nothing here.
-    ''' The square that received the drop is both sender and destination.
+    ''' GetData returns Nothing when the drop carries no PictureBox, so the piece passed on can be
+    ''' Nothing here. The square that received the drop is both sender and destination.
     ''' </summary>
     Private Sub c_05_DragDrop(sender As Object, e As DragEventArgs) Handles c_05.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
         ' The drop handlers of every square pass the same four arguments, so DoBoardDragDrop alone
         ' decides what a drop means.
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub c_05_MouseMove(sender As Object, e As MouseEventArgs) Handles c_05.MouseMove
@@ -24,9 +22,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_05_DragLeave(sender As Object, e As EventArgs) Handles c_05.DragLeave
-        ' The target is the square named by this handler, which is the same control as sender.
-        Dim target As PictureBox = c_05
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, c_05)
     End Sub
 
     ''' <summary>
@@ -40,9 +36,7 @@ Partial Public Class MainFrm
     Private Sub c_07_DragDrop(sender As Object, e As DragEventArgs) Handles c_07.DragDrop
         ' The payload is read back as the PictureBox the drag started from. Any other data type
         ' gives Nothing.
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub c_07_MouseMove(sender As Object, e As MouseEventArgs) Handles c_07.MouseMove
@@ -54,8 +48,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_07_DragLeave(sender As Object, e As EventArgs) Handles c_07.DragLeave
-        Dim target As PictureBox = c_07
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, c_07)
     End Sub
 
     Private Sub c_06_DragEnter(sender As Object, e As DragEventArgs) Handles c_06.DragEnter
@@ -63,9 +56,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_06_DragDrop(sender As Object, e As DragEventArgs) Handles c_06.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub c_06_MouseMove(sender As Object, e As MouseEventArgs) Handles c_06.MouseMove
@@ -77,8 +68,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub c_06_DragLeave(sender As Object, e As EventArgs) Handles c_06.DragLeave
-        Dim target As PictureBox = c_06
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, c_06)
     End Sub
 
     Private Sub z01_DragEnter(sender As Object, e As DragEventArgs) Handles z01.DragEnter
@@ -86,9 +76,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub z01_DragDrop(sender As Object, e As DragEventArgs) Handles z01.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub z01_MouseMove(sender As Object, e As MouseEventArgs) Handles z01.MouseMove
@@ -100,8 +88,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub z01_DragLeave(sender As Object, e As EventArgs) Handles z01.DragLeave
-        Dim target As PictureBox = z01
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, z01)
     End Sub
 
     Private Sub z02_DragEnter(sender As Object, e As DragEventArgs) Handles z02.DragEnter
@@ -109,9 +96,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub z02_DragDrop(sender As Object, e As DragEventArgs) Handles z02.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub z02_MouseMove(sender As Object, e As MouseEventArgs) Handles z02.MouseMove
@@ -123,8 +108,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub z02_DragLeave(sender As Object, e As EventArgs) Handles z02.DragLeave
-        Dim target As PictureBox = z02
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, z02)
     End Sub
 
     Private Sub z03_DragEnter(sender As Object, e As DragEventArgs) Handles z03.DragEnter
@@ -132,9 +116,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub z03_DragDrop(sender As Object, e As DragEventArgs) Handles z03.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub z03_MouseMove(sender As Object, e As MouseEventArgs) Handles z03.MouseMove
@@ -146,8 +128,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub z03_DragLeave(sender As Object, e As EventArgs) Handles z03.DragLeave
-        Dim target As PictureBox = z03
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, z03)
     End Sub
 
     Private Sub z04_DragEnter(sender As Object, e As DragEventArgs) Handles z04.DragEnter
@@ -155,9 +136,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub z04_DragDrop(sender As Object, e As DragEventArgs) Handles z04.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub z04_MouseMove(sender As Object, e As MouseEventArgs) Handles z04.MouseMove
@@ -169,8 +148,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub z04_DragLeave(sender As Object, e As EventArgs) Handles z04.DragLeave
-        Dim target As PictureBox = z04
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, z04)
     End Sub
 
     Private Sub z05_DragEnter(sender As Object, e As DragEventArgs) Handles z05.DragEnter
@@ -178,9 +156,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub z05_DragDrop(sender As Object, e As DragEventArgs) Handles z05.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub z05_MouseMove(sender As Object, e As MouseEventArgs) Handles z05.MouseMove
@@ -192,8 +168,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub z05_DragLeave(sender As Object, e As EventArgs) Handles z05.DragLeave
-        Dim target As PictureBox = z05
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, z05)
     End Sub
 
     Private Sub x01_DragEnter(sender As Object, e As DragEventArgs) Handles x01.DragEnter
@@ -201,9 +176,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub x01_DragDrop(sender As Object, e As DragEventArgs) Handles x01.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub x01_MouseMove(sender As Object, e As MouseEventArgs) Handles x01.MouseMove
@@ -215,8 +188,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub x01_DragLeave(sender As Object, e As EventArgs) Handles x01.DragLeave
-        Dim target As PictureBox = x01
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, x01)
     End Sub
 
     Private Sub x02_DragEnter(sender As Object, e As DragEventArgs) Handles x02.DragEnter
@@ -224,9 +196,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub x02_DragDrop(sender As Object, e As DragEventArgs) Handles x02.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub x02_MouseMove(sender As Object, e As MouseEventArgs) Handles x02.MouseMove
@@ -238,8 +208,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub x02_DragLeave(sender As Object, e As EventArgs) Handles x02.DragLeave
-        Dim target As PictureBox = x02
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, x02)
     End Sub
 
     Private Sub x03_DragEnter(sender As Object, e As DragEventArgs) Handles x03.DragEnter
@@ -247,9 +216,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub x03_DragDrop(sender As Object, e As DragEventArgs) Handles x03.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub x03_MouseMove(sender As Object, e As MouseEventArgs) Handles x03.MouseMove
@@ -261,8 +228,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub x03_DragLeave(sender As Object, e As EventArgs) Handles x03.DragLeave
-        Dim target As PictureBox = x03
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, x03)
     End Sub
 
     Private Sub x04_DragEnter(sender As Object, e As DragEventArgs) Handles x04.DragEnter
@@ -270,9 +236,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub x04_DragDrop(sender As Object, e As DragEventArgs) Handles x04.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub x04_MouseMove(sender As Object, e As MouseEventArgs) Handles x04.MouseMove
@@ -284,8 +248,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub x04_DragLeave(sender As Object, e As EventArgs) Handles x04.DragLeave
-        Dim target As PictureBox = x04
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, x04)
     End Sub
 
     Private Sub x05_DragEnter(sender As Object, e As DragEventArgs) Handles x05.DragEnter
@@ -293,9 +256,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub x05_DragDrop(sender As Object, e As DragEventArgs) Handles x05.DragDrop
-        Dim source As PictureBox = CType(e.Data.GetData(GetType(PictureBox)), PictureBox)
-        Dim destination As PictureBox = CType(sender, PictureBox)
-        DoBoardDragDrop(sender, e, source, destination)
+        DoBoardDragDrop(sender, e, CType(e.Data.GetData(GetType(PictureBox)), PictureBox), CType(sender, PictureBox))
     End Sub
 
     Private Sub x05_MouseMove(sender As Object, e As MouseEventArgs) Handles x05.MouseMove
@@ -307,8 +268,7 @@ Partial Public Class MainFrm
     End Sub
 
     Private Sub x05_DragLeave(sender As Object, e As EventArgs) Handles x05.DragLeave
-        Dim target As PictureBox = x05
-        DoBoardDragLeave(sender, e, target)
+        DoBoardDragLeave(sender, e, x05)
     End Sub
 
     ''' <summary>
@@ -316,11 +276,8 @@ Partial Public Class MainFrm
     ''' through the drop routine, so both paths share one set of rules.
     ''' </summary>
     Private Sub moves_Click(sender As Object, e As EventArgs) Handles moves.Click
-        ' Select Case on a Boolean needs a constant to match. Case Else therefore covers
-        ' MovingForWards = False.
-        Const forwards As Boolean = True
         Select Case MovingForWards
-            Case forwards
+            Case True
                 If PossibleMoves IsNot Nothing Then
                     MovesFrm.ShowDialog()
                 Else
@@ -346,7 +303,7 @@ Partial Public Class MainFrm
             ' The destination is passed as sender to mirror a real drop, where sender is the
             ' receiving square. Because e is Nothing, DoBoardDragDrop must not read the drag
             ' arguments on this path.
-            DoBoardDragDrop(CObj(destination), Nothing, source, destination)
+            DoBoardDragDrop(destination, Nothing, source, destination)
         End If
     End Sub
 

@@ -131,7 +131,7 @@ Module MainMod
                     MainFrm.btn_spinner.Enabled = True
                     MainFrm.btn_spinner.Image = Graphics.spinner_enabled.Image
                     MainFrm.pctCurrPlayer.Select()
-                    If PlayerSequence(CurrentPlayer).myTypeOfPlayer = "Computer Opponent" Then
+                    If PlayerSequence(CurrentPlayer).myTypeOfPlayer = ComputerOpponent Then
                         ' A computer player spins straight away, so this call re-enters the turn
                         ' cycle from inside the drop handler.
                         MainFrm.btn_spinner_Click(vbNull, Nothing)
@@ -160,7 +160,7 @@ Module MainMod
                 FinCount += 1
             End If
         Next
-        If FinCount = 5 Then
+        If FinCount = NumberOfGamePieces Then
             Win = True
             GameStage = "Idle"
             MainFrm.moves.Enabled = False
@@ -935,7 +935,7 @@ Module MainMod
                 msg = "Trying again to determine order of play."
                 Log(msg)
                 SetCurrentPlayerPawnImage()
-                If PlayerSequence(CurrentPlayer).myTypeOfPlayer = "Computer Opponent" Then
+                If PlayerSequence(CurrentPlayer).myTypeOfPlayer = ComputerOpponent Then
                     Info("Computerplayer " & PlayerSequence(CurrentPlayer).myAlias & " spins the Spinner.")
                     DiceClickBeingProcessed = False
                     Waiting4Dice = True
@@ -953,7 +953,7 @@ Module MainMod
                 Log(msg)
                 SetCurrentPlayerPawnImage()
 
-                If PlayerSequence(CurrentPlayer).myTypeOfPlayer = "Computer Opponent" Then
+                If PlayerSequence(CurrentPlayer).myTypeOfPlayer = ComputerOpponent Then
                     Info("Computerplayer" & PlayerSequence(0).myAlias & " spins the Spinner.")
                     Waiting4Dice = True
                     MainFrm.btn_spinner_Click(vbNull, Nothing)
@@ -965,12 +965,12 @@ Module MainMod
             End If
         Else
             Select Case PlayerSequence(CurrentPlayer).myTypeOfPlayer
-                Case "Human Opponent"
+                Case HumanOpponent
                     SetCurrentPlayerPawnImage()
                     Info(PlayerSequence(CurrentPlayer).myAlias & " spin the Spinner.")
                     Waiting4Dice = True
 
-                Case "Computer Opponent"
+                Case ComputerOpponent
                     SetCurrentPlayerPawnImage()
                     Info(PlayerSequence(CurrentPlayer).myAlias & " spins the Spinner.")
                     DiceClickBeingProcessed = False
@@ -1074,8 +1074,6 @@ Module MainMod
             Dim Vertragingstijd As Integer = 0
             Dim Vertraging As Integer = 10
 
-            Dim fX As Single    'X interval
-            Dim fY As Single    'Y interval
             Dim fI As Single    'Interval factor
             Dim fX1 As Single   'X value
             Dim fY1 As Single   'Y value
@@ -1201,7 +1199,7 @@ Module MainMod
                             MovingForWards = False
 
                             Select Case PlayerSequence(CurrentPlayer).myTypeOfPlayer
-                                Case "Human Opponent"
+                                Case HumanOpponent
                                     MainFrm.moves.Enabled = True
                                     MainFrm.moves.Image = Graphics.moves_enabled.Image
                                     Info(PlayerSequence(CurrentPlayer).myAlias & ", move a piece " & Score.ToString & " place(s) backwards.")
@@ -1209,7 +1207,7 @@ Module MainMod
                                     MainFrm.btn_spinner.Enabled = False
                                     DiceClickBeingProcessed = False
 
-                                Case "Computer Opponent"
+                                Case ComputerOpponent
                                     MovingForWards = False
                                     MoveIndex = 0
                                     Dim SourcePB As PictureBox
@@ -1244,10 +1242,10 @@ Module MainMod
                 MainFrm.moves.Enabled = True
                 MainFrm.moves.Image = Graphics.moves_enabled.Image
                 Select Case PlayerSequence(CurrentPlayer).myTypeOfPlayer
-                    Case "Human Opponent"
+                    Case HumanOpponent
                         Info(PlayerSequence(CurrentPlayer).myAlias & " your score is " & Score & ", select your move.")
 
-                    Case "Computer Opponent"
+                    Case ComputerOpponent
                         MoveIndex = 0
                         Dim SourcePB As PictureBox
                         Dim DestinationPB As PictureBox
@@ -1290,9 +1288,9 @@ Module MainMod
 
 
         Select Case PlayerSequence(CurrentPlayer).myTypeOfPlayer
-            Case "Human Opponent"
+            Case HumanOpponent
                 MainFrm.txt_info.Text = PlayerSequence(CurrentPlayer).myAlias & ", please spin the Spinner."
-            Case "Computer Opponent"
+            Case ComputerOpponent
                 MainFrm.txt_info.Text = "Computer Opponent " & PlayerSequence(CurrentPlayer).myAlias & " spins the Spinner."
                 MainFrm.btn_spinner_Click(vbNull, Nothing)
 

@@ -78,7 +78,7 @@ Public Class MovesFrm
                 btn_move.Enabled = True
                 MoveIndex = CInt(row.Text) - 1
                 idx = PossibleMoves(MoveIndex).PawnID
-                MainFrm.focus_rood.Parent = CType(Pawns(idx).MyCurrentLocation, Control)
+                MainFrm.focus_rood.Parent = Pawns(idx).MyCurrentLocation
                 MainFrm.focus_rood.Location = New Point(0, 0)
                 MainFrm.focus_rood.Visible = True
                 MainFrm.focus_rood.BringToFront()

@@ -92,10 +92,6 @@ Public Class RemoveSaveGames
                 Call WriteLog("[VulEdit_lv] error: " & ex.Message)
             End If
             MsgBox("[VulEdit_lv] error: " & ex.Message)
-        Finally
-            Dim idx As Integer
-            idx = lv.Items.Count
-
         End Try
     End Sub
 

@@ -129,14 +129,14 @@ Public Class Restoregame
             ' GameStage was just set to "Running", so only the player type decides here.
             ' SpinnerState True means the turn still needs a spin. False means the spin was
             ' already made and Score is restored, so the turn goes straight on.
-            If GameStage = "Running" And (PlayerSequence(CurrentPlayer).myTypeOfPlayer = "Computer Opponent") Then
+            If GameStage = "Running" And (PlayerSequence(CurrentPlayer).myTypeOfPlayer = ComputerOpponent) Then
                 Select Case (SaveGameArray(0).SpinnerState)
                     Case True
                         MainFrm.btn_spinner_Click(vbNull, Nothing)
                     Case False
                         ProcessThisTurn()
                 End Select
-            ElseIf GameStage = "Running" And (PlayerSequence(CurrentPlayer).myTypeOfPlayer = "Human Opponent") Then
+            ElseIf GameStage = "Running" And (PlayerSequence(CurrentPlayer).myTypeOfPlayer = HumanOpponent) Then
                 Select Case (SaveGameArray(0).SpinnerState)
                     Case True
                         Exit Select

@@ -11,10 +11,10 @@ Module SQL
         RemoveSaveGame = False
         Dim IsSucces As Boolean = False
         Try
-            ' State 1 is ConnectionState.Open and 0 is Closed. An open connection is closed and
-            ' reopened, so the statement always runs on a freshly opened connection.
-            If Connect.State = 1 Then Connect.Close()
-            If Connect.State = 0 Then Connect.Open()
+            ' An open connection is closed and reopened, so the statement always runs on a freshly
+            ' opened connection.
+            If Connect.State = ConnectionState.Open Then Connect.Close()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim mycmd As SQLite.SQLiteCommand = Connect.CreateCommand
             mycmd.CommandText = SQLCmd
             mycmd.ExecuteNonQuery()
@@ -33,7 +33,7 @@ Module SQL
         ' after the list has already been cleared.
         MainFrm.lst_log.Items.Clear()
         Dim Rec As String
-        If Connect.State = 0 Then Connect.Open()
+        If Connect.State = ConnectionState.Closed Then Connect.Open()
         Dim mycmd As SQLite.SQLiteCommand = Connect.CreateCommand
         mycmd.CommandText = MySQL
         Dim myreader As SQLite.SQLiteDataReader = mycmd.ExecuteReader
@@ -66,7 +66,7 @@ Module SQL
             Msgstr = "Too many lines in log, " & TooMany & " line(s) not stored."
         End If
         Try
-            If Connect.State = 0 Then Connect.Open()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim mycmd As SQLite.SQLiteCommand
             Dim Query As String
             Dim MySQL As String = "insert into Logrecord (MHN_ID ,REGELNR ,TEXT ) VALUES ("
@@ -107,7 +107,7 @@ Module SQL
         Dim fin As String = ""
         Dim dst As String = ""
         Try
-            If Connect.State = 0 Then Connect.Open()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim mycmd As SQLite.SQLiteCommand = Connect.CreateCommand
             mycmd.CommandText = MySQL
             Dim myreader As SQLite.SQLiteDataReader = mycmd.ExecuteReader
@@ -162,7 +162,7 @@ Module SQL
         Dim IsSucces As Boolean = False
         Dim id As Integer
         Try
-            If Connect.State = 0 Then Connect.Open()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim mycmd As SQLite.SQLiteCommand = Connect.CreateCommand
             mycmd.CommandText = MySQL
             Dim myreader As SQLite.SQLiteDataReader = mycmd.ExecuteReader
@@ -194,7 +194,7 @@ Module SQL
 
     Public Function Get_SaveGames(ByVal MySQL As String, ByRef Succes As Boolean) As SavegamesRecord
         Try
-            If Connect.State = 0 Then Connect.Open()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim mycmd As SQLite.SQLiteCommand = Connect.CreateCommand
             mycmd.CommandText = MySQL
             Dim myreader As SQLite.SQLiteDataReader = mycmd.ExecuteReader
@@ -245,7 +245,7 @@ Module SQL
         Dim i As Integer
         Try
 
-            If Connect.State = 0 Then Connect.Open()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
             mycmd = Connect.CreateCommand
 
             MySQL = "insert into Pawns (INX , GME_ID ,MyCurrentLocation ,MyBaseLocation, MyFinishLocation, MyDestination , " _
@@ -318,7 +318,7 @@ Module SQL
         Dim i As Integer
         Try
 
-            If Connect.State = 0 Then Connect.Open()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
             mycmd = Connect.CreateCommand
 
             MySQL = "insert into Player (INX , GME_ID ,FirstDiceThrow ,myAlias ,myTypeOfPlayer ,myColor) " _
@@ -367,7 +367,7 @@ Module SQL
             My_SpinnerState = "1"
         End If
         Try
-            If Connect.State = 0 Then Connect.Open()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim mycmd As SQLite.SQLiteCommand = Connect.CreateCommand
             Dim MySQL As String = "insert into SaveGames (ID, TIMESTAMP, GAMESTAGE,CURRENT_PLAYER,TXT_INFO,DESCRIPTION,Score,SpinnerState)" _
             & " VALUES (" & ID & ",'" & timestamp & "','" & GameStage & "'," & CurrentPlayer & "," _
@@ -389,9 +389,9 @@ Module SQL
         ' caller instead of showing the message box.
         Dim GameID As Integer = CInt(Savegame.txt_game_id.Text)
         Try
-            If Connect.State = 1 Then Connect.Close()
+            If Connect.State = ConnectionState.Open Then Connect.Close()
 
-            If Connect.State = 0 Then Connect.Open()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim mycmd As SQLite.SQLiteCommand = Connect.CreateCommand
             ' Only the SaveGames row is removed. Rows in Pawns, Player and Logrecord with the same
             ' game ID are left in place.
@@ -408,7 +408,7 @@ Module SQL
         Dim LastVal As Integer = -1
         Dim ResultVal As Integer = -1
         Try
-            If Connect.State = 0 Then Connect.Open()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim mycmd As SQLite.SQLiteCommand = Connect.CreateCommand
 
             mycmd.CommandText = "select max(NEXTVAL) from GME_SEQ1"
@@ -438,7 +438,7 @@ Module SQL
             ' leave it open.
             Connect.Close()
 
-            If Connect.State = 0 Then Connect.Open()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
 
             ' Only the newest value is kept. After handing out 42, every smaller row is deleted,
             ' so the table holds just 42.
@@ -446,7 +446,7 @@ Module SQL
             mycmd.ExecuteNonQuery()
             mycmd.Dispose()
 
-            If Connect.State = 1 Then Connect.Close()
+            If Connect.State = ConnectionState.Open Then Connect.Close()
         Catch ex As Exception
             MsgBox("[GME_SEQ1_NEXTVAL] error: " & ex.Message, vbExclamation, "Senet says:")
             ResultVal = -1
@@ -463,7 +463,7 @@ Module SQL
         ExecuteSQL = False
         Dim IsSucces As Boolean = False
         Try
-            If Connect.State = 0 Then Connect.Open()
+            If Connect.State = ConnectionState.Closed Then Connect.Open()
             Dim mycmd As SQLite.SQLiteCommand = Connect.CreateCommand
             mycmd.CommandText = SQLCmd
             mycmd.ExecuteNonQuery()

@@ -8,11 +8,11 @@ Public Class Settings
     Private Sub VulWaardenIn()
         ' The text must match the combo items exactly; any other value, including an empty one,
         ' shows as Computer Opponent.
-        If Init.PlayerSequence(0).myTypeOfPlayer = "Human Opponent" Then
+        If Init.PlayerSequence(0).myTypeOfPlayer = Init.HumanOpponent Then
             cmb_red.SelectedIndex = 0
         Else : cmb_red.SelectedIndex = 1
         End If
-        If Init.PlayerSequence(1).myTypeOfPlayer = "Human Opponent" Then
+        If Init.PlayerSequence(1).myTypeOfPlayer = Init.HumanOpponent Then
             cmb_purple.SelectedIndex = 0
         Else : cmb_purple.SelectedIndex = 1
         End If
@@ -34,24 +34,21 @@ Public Class Settings
 
 
     Private Sub btn_ok_Click(sender As Object, e As EventArgs) Handles btn_ok.Click
-        Dim myBoolean As Boolean = True
-
         ' opslaan in mySettings 
         Init.LastFiveSave = chk_LastFiveSave.Checked
         If Init.LastFiveSave Then My.Settings.LastFiveSave = "1" : MainFrm.lamp.Image = Graphics.pb_lampaan.Image Else My.Settings.LastFiveSave = "0" : MainFrm.lamp.Image = Graphics.pb_lampuit.Image
 
         ' A SelectedIndex of -1 leaves the player type unchanged.
         Select Case cmb_red.SelectedIndex
-            Case 0 : Init.PlayerSequence(0).myTypeOfPlayer = "Human Opponent"
-            Case 1 : Init.PlayerSequence(0).myTypeOfPlayer = "Computer Opponent"
+            Case 0 : Init.PlayerSequence(0).myTypeOfPlayer = Init.HumanOpponent
+            Case 1 : Init.PlayerSequence(0).myTypeOfPlayer = Init.ComputerOpponent
         End Select
         Select Case cmb_purple.SelectedIndex
-            Case 0 : Init.PlayerSequence(1).myTypeOfPlayer = "Human Opponent"
-            Case 1 : Init.PlayerSequence(1).myTypeOfPlayer = "Computer Opponent"
+            Case 0 : Init.PlayerSequence(1).myTypeOfPlayer = Init.HumanOpponent
+            Case 1 : Init.PlayerSequence(1).myTypeOfPlayer = Init.ComputerOpponent
         End Select
 
-        ' myBoolean is always True, so this branch follows the checkbox.
-        If myBoolean = chk_MoveBackWards.Checked Then
+        If chk_MoveBackWards.Checked Then
             ' True
             My.Settings.MoveBackWards = "1"
             MainFrm.lamp_backwards.Image = Graphics.pb_lampaan.Image
